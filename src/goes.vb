@@ -22,7 +22,7 @@ Public Class goes
 
     End Sub
     Private Sub goes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        My.Computer.Registry.CurrentUser.CreateSubKey("valid")
+        My.Computer.Registry.CurrentUser.CreateSubKey("valid").Close()
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\valid", "", "0")
     End Sub
 End Class
