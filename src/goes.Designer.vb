@@ -20,7 +20,7 @@ Partial Class goes
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.txt = New System.Windows.Forms.TextBox
-        Me.vla = New System.Windows.Forms.Button
+        Me.btnValidate = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'txt
@@ -30,21 +30,21 @@ Partial Class goes
         Me.txt.Size = New System.Drawing.Size(209, 20)
         Me.txt.TabIndex = 0
         '
-        'vla
+        'btnValidate
         '
-        Me.vla.Location = New System.Drawing.Point(81, 158)
-        Me.vla.Name = "vla"
-        Me.vla.Size = New System.Drawing.Size(156, 53)
-        Me.vla.TabIndex = 1
-        Me.vla.Text = "Validate"
-        Me.vla.UseVisualStyleBackColor = True
+        Me.btnValidate.Location = New System.Drawing.Point(81, 158)
+        Me.btnValidate.Name = "btnValidate"
+        Me.btnValidate.Size = New System.Drawing.Size(156, 53)
+        Me.btnValidate.TabIndex = 1
+        Me.btnValidate.Text = "Validate"
+        Me.btnValidate.UseVisualStyleBackColor = True
         '
         'goes
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(284, 264)
-        Me.Controls.Add(Me.vla)
+        Me.Controls.Add(Me.btnValidate)
         Me.Controls.Add(Me.txt)
         Me.Name = "goes"
         Me.Text = "Validate"
@@ -53,5 +53,5 @@ Partial Class goes
 
     End Sub
     Friend WithEvents txt As System.Windows.Forms.TextBox
-    Friend WithEvents vla As System.Windows.Forms.Button
+    Friend WithEvents btnValidate As System.Windows.Forms.Button
 End Class

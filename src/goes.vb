@@ -1,5 +1,5 @@
 Public Class goes
-    Private Sub vla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vla.Click
+    Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
         Dim number(11) As Integer
         Dim x As Decimal
         Dim multi As VariantType

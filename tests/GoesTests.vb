@@ -61,7 +61,7 @@ Public Class GoesTests
         afterLoad?.Invoke()
         form.txt.Text = text
         timer.Start()
-        form.vla.PerformClick()
+        form.btnValidate.PerformClick()
         timer.Dispose()
         form.Close()
         Return boxes.ToArray()
